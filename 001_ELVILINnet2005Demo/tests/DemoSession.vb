@@ -123,7 +123,8 @@ Public Class DemoSession
 
     Public Sub Dispose() Implements IDisposable.Dispose
         mTimer.Stop()
-        For Each frmOpen As Form In Application.OpenForms.Cast(Of Form)().ToList()
+        ' The other windows first, as they give control back to the main window when they close.
+        For Each frmOpen As Form In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
             frmOpen.Close()
         Next
         frmMain.objSMS.CloseCOMPort()

@@ -32,6 +32,7 @@ namespace LC_SMS_CS_2005_Demo.Tests
         readonly List<Process> processes = new List<Process>();
         readonly StringBuilder modemLog = new StringBuilder();
         readonly Timer timer = new Timer { Interval = 50 };
+        readonly Timer windowTimer = new Timer { Interval = 50 };
 
         /// <param name="pin">A SIM PIN for the stand-in's data, which makes its SIM start locked.</param>
         /// <param name="silentPort">Lists a port where nothing answers before the stand-in's.</param>
@@ -70,17 +71,24 @@ namespace LC_SMS_CS_2005_Demo.Tests
         }
 
         /// <summary>
-        /// Waits up to five seconds for the stand-in to print the text (each command it received,
-        /// and each PDU), and returns what it printed.
+        /// What the stand-in printed: each command it received, and each PDU.
+        /// </summary>
+        public string ModemLog()
+        {
+            lock (modemLog) return modemLog.ToString();
+        }
+
+        /// <summary>
+        /// Waits up to five seconds for the stand-in to print the text, and returns its log.
         /// </summary>
         public string WaitForModem(string text)
         {
             for (int i = 0; i < 100; i++)
             {
-                lock (modemLog) if (modemLog.ToString().Contains(text)) break;
+                if (ModemLog().Contains(text)) break;
                 System.Threading.Thread.Sleep(50);
             }
-            lock (modemLog) return modemLog.ToString();
+            return ModemLog();
         }
 
         /// <summary>
@@ -92,6 +100,30 @@ namespace LC_SMS_CS_2005_Demo.Tests
             button.PerformClick();
             Application.DoEvents();
             return Messages.GetRange(before, Messages.Count - before);
+        }
+
+        /// <summary>
+        /// Clicks a button that opens a modal window of type T, takes the steps in that window once
+        /// it shows, then closes it.
+        /// </summary>
+        public void Click<T>(Button button, Action<T> steps) where T : Form
+        {
+            Exception failure = null;
+            EventHandler tick = null;
+            tick = (sender, e) =>
+            {
+                T window = Window<T>();
+                if (window == null || !window.Visible) return;
+                windowTimer.Stop();
+                windowTimer.Tick -= tick;
+                try { steps(window); }
+                catch (Exception exception) { failure = exception; }
+                window.Close();
+            };
+            windowTimer.Tick += tick;
+            windowTimer.Start();
+            button.PerformClick();
+            if (failure != null) System.Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw();
         }
 
         /// <summary>
@@ -131,7 +163,8 @@ namespace LC_SMS_CS_2005_Demo.Tests
         public void Dispose()
         {
             timer.Stop();
-            foreach (Form form in Application.OpenForms.Cast<Form>().ToList()) form.Close();
+            // The other windows first, as the main window owns them.
+            foreach (Form form in Application.OpenForms.Cast<Form>().Reverse().ToList()) form.Close();
             frmMain.objSMS.CloseCOMPort();
             Application.DoEvents();
             foreach (Process process in processes)
