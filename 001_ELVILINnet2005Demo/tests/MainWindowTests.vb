@@ -100,13 +100,14 @@ Public Class MainWindowTests
     <Fact>
     Public Sub GenerateLogWritesTheDialogueToTheLogFile()
         Using objSession As New DemoSession
-            File.Delete(lcgsmSMS.GSMSMS.LogFile)
+            Dim strLogFile As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "lcgsmSMS.log")
+            File.Delete(strLogFile)
             objSession.Main.chkLog.Checked = True
             objSession.Click(objSession.Main.btnOpen)
             objSession.Main.chkLog.Checked = False
             objSession.Click(objSession.Main.btnClose)
             objSession.Click(objSession.Main.btnOpen)
-            Dim strLog As String = File.ReadAllText(lcgsmSMS.GSMSMS.LogFile)
+            Dim strLog As String = File.ReadAllText(strLogFile)
             Assert.Single(strLog.Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries), Function(strLine) strLine.EndsWith(" > AT<CR>"))
             Assert.Contains("< AT<CR><CR><LF>OK<CR><LF>", strLog)
         End Using

@@ -113,13 +113,14 @@ namespace LC_SMS_CS_2005_Demo.Tests
         {
             using (var session = new DemoSession())
             {
-                File.Delete(lcgsmSMS.GSMSMS.LogFile);
+                string logFile = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "lcgsmSMS.log");
+                File.Delete(logFile);
                 session.Main.chkLog.Checked = true;
                 session.Click(session.Main.btnOpen);
                 session.Main.chkLog.Checked = false;
                 session.Click(session.Main.btnClose);
                 session.Click(session.Main.btnOpen);
-                string log = File.ReadAllText(lcgsmSMS.GSMSMS.LogFile);
+                string log = File.ReadAllText(logFile);
                 Assert.Single(log.Split(new[] { "\r\n" }, StringSplitOptions.RemoveEmptyEntries), line => line.EndsWith(" > AT<CR>"));
                 Assert.Contains("< AT<CR><CR><LF>OK<CR><LF>", log);
             }

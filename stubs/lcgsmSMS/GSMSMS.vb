@@ -19,10 +19,10 @@ End Interface
 Public Class GSMSMS
     Implements _GSMSMS
 
-    Public Const ERR_PORT As Integer = 1
-    Public Const ERR_TIMEOUT As Integer = 2
-    Public Const ERR_MODEM As Integer = 3
-    Public Const ERR_MESSAGE As Integer = 4
+    Private Const ERR_PORT As Integer = 1
+    Private Const ERR_TIMEOUT As Integer = 2
+    Private Const ERR_MODEM As Integer = 3
+    Private Const ERR_MESSAGE As Integer = 4
 
     ' The trial edition reads the text of only the first ten entries and four characters of a
     ' phone number.
@@ -82,7 +82,7 @@ Public Class GSMSMS
     ''' <summary>
     ''' The file that Log appends the dialogue with the modem to, beside the program.
     ''' </summary>
-    Public Shared ReadOnly Property LogFile() As String
+    Private Shared ReadOnly Property LogFile() As String
         Get
             Return Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "lcgsmSMS.log")
         End Get
