@@ -9,7 +9,6 @@ Friend Class InboxEntry
     Public Phone As String = ""
     Public SMSC As String = ""
     Public Time As String = ""
-    Public Text As String = ""
     ' Concatenation: reference, number of parts, and the parts present (1-based).
     Public Reference As Integer = -1
     Public Total As Integer
@@ -39,12 +38,6 @@ Friend Class InboxEntry
             End If
             Dim intAt As Integer = objFirst.Parts.FindIndex(Function(intPart) intPart > objEntry.Parts(0))
             If intAt < 0 Then intAt = objFirst.Parts.Count
-            ' Text positions of the parts before intAt.
-            Dim intChars As Integer = 0
-            For Each strPart As String In objFirst.mcolTexts.GetRange(0, intAt)
-                intChars += strPart.Length
-            Next
-            objFirst.Text = objFirst.Text.Insert(intChars, objEntry.Text)
             objFirst.mcolTexts.Insert(intAt, objEntry.Text)
             objFirst.Parts.Insert(intAt, objEntry.Parts(0))
             objFirst.Indexes.AddRange(objEntry.Indexes)
@@ -56,9 +49,14 @@ Friend Class InboxEntry
     Private mcolTexts As New List(Of String)
 
     Public Sub New(ByVal strText As String)
-        Text = strText
         mcolTexts.Add(strText)
     End Sub
+
+    Public ReadOnly Property Text() As String
+        Get
+            Return String.Concat(mcolTexts.ToArray)
+        End Get
+    End Property
 End Class
 
 Friend Module Pdu
