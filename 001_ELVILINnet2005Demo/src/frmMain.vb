@@ -291,7 +291,7 @@ Public Class frmMain
         txtTerminal.Enabled = False
         ' Enter (13) and Ctrl+Z (26) send the line. The key itself is appended as the terminator.
         If e.KeyChar = ChrW(13) Or e.KeyChar = ChrW(26) Then
-            arr = Split(txtTerminal.Text, vbCrLf)
+            arr = Split(txtTerminal.Text, vbLf)
             ' Only the last line of the box is sent, wherever the caret is.
             strSetText = arr(UBound(arr))
 

@@ -54,6 +54,19 @@ Public Class CallsAndSettingsTests
     End Sub
 
     <Fact>
+    Public Sub ModemInformationOnAPortThatIsNotOpenFillsItsWindowAndGivesControlBack()
+        Using objSession As New DemoSession
+            objSession.Click(objSession.Main.btnModemInformation)
+            With DemoSession.Window(Of frmModemInfo)()
+                Assert.Equal({"0", "", "", "", "", "", "0", "", "False"}, {.txtBatteryLevel.Text, .txtIMEI.Text, .txtIMSI.Text, .txtManufacturer.Text, .txtModel.Text, .txtFirmware.Text, .txtSignalStrength.Text, .txtNetworkInfo.Text, .txtSMSSupported.Text})
+                Assert.Equal("The COM port is not open.", frmMain.objSMS.ErrorDescription)
+                objSession.Click(.btnClose)
+            End With
+            Assert.True(objSession.Main.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ApplySettingsUnlocksTheSimWithTheRightPinAndGetSettingsReadsThemBack()
         Using objSession As New DemoSession("1234")
             With objSession.Main

@@ -81,10 +81,11 @@ Public Class MainWindowTests
     Public Sub TerminalCommandGetsTheModemReplyAppended()
         Using objSession As New DemoSession
             objSession.Click(objSession.Main.btnOpen)
-            objSession.Main.txtTerminal.Text = "AT" & vbCrLf & "AT+CGMI"
+            ' An earlier reply, then the line feed alone that Enter inserts under Mono, then the command.
+            objSession.Main.txtTerminal.Text = "AT" & vbCrLf & "AT" & vbCrLf & "OK" & vbLf & "AT+CGMI"
             DemoSession.Press(objSession.Main.txtTerminal, ChrW(13))
             ' Only the last line is sent; the modem echoes it.
-            Assert.Equal("AT" & vbCrLf & "AT+CGMI" & vbCrLf & "AT+CGMI" & vbCrLf & "Stand-in Modems" & vbCrLf & "OK", objSession.Main.txtTerminal.Text)
+            Assert.Equal("AT" & vbCrLf & "AT" & vbCrLf & "OK" & vbLf & "AT+CGMI" & vbCrLf & "AT+CGMI" & vbCrLf & "Stand-in Modems" & vbCrLf & "OK", objSession.Main.txtTerminal.Text)
         End Using
     End Sub
 

@@ -634,7 +634,7 @@ Public Class GSMSMS
     Public ReadOnly Property SMSSupported() As Boolean
         Get
             Dim arrFields() As String = Query("AT+CSMS?", "+CSMS:")
-            Return arrFields IsNot Nothing AndAlso arrFields.Length >= 3 AndAlso arrFields(1) = "1" And arrFields(2) = "1"
+            Return arrFields IsNot Nothing AndAlso arrFields.Length >= 3 AndAlso arrFields(1) = "1" AndAlso arrFields(2) = "1"
         End Get
     End Property
 
