@@ -467,13 +467,18 @@ Public Class frmMain
     End Sub
 
     Private Sub btnApplySettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApplySettings.Click
+        Dim shtDelay, shtRetry, shtTimeout As Short
+        ' The three numbers are checked first, so a box that holds no number is reported and
+        ' nothing is applied.
+        If Not (Short.TryParse(txtSMSDelay.Text, shtDelay) AndAlso Short.TryParse(txtSMSRetry.Text, shtRetry) AndAlso Short.TryParse(txtTimeout.Text, shtTimeout)) Then
+            MessageBox.Show("Please enter a number in Timeout, SMS Interval and SMS Retry.", "LC SMS VB.net DEMO", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
         objSMS.PIN = txtPin.Text
         objSMS.SMSC = txtSMSC.Text
-        ' The text boxes are assigned directly to the properties with implicit conversion, and
-        ' nothing here validates them.
-        objSMS.SMSInterval = txtSMSDelay.Text
-        objSMS.SMSRetry = txtSMSRetry.Text
-        objSMS.Timeout = txtTimeout.Text
+        objSMS.SMSInterval = shtDelay
+        objSMS.SMSRetry = shtRetry
+        objSMS.Timeout = shtTimeout
     End Sub
 
 

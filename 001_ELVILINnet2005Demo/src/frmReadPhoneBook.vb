@@ -40,6 +40,7 @@ Public Class frmReadPhoneBook
         If frmMain.objSMS.ErrorNo <> 0 Then
             MessageBox.Show(frmMain.objSMS.ErrorDescription, "LC SMS VB.net DEMO", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Me.Enabled = True
+            tmrReadPB.Enabled = True
             Me.Cursor = Cursors.Default
             Exit Sub
         End If
@@ -116,8 +117,15 @@ Public Class frmReadPhoneBook
 
     Private Sub chkPBTimer_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkPBTimer.CheckedChanged
         If chkPBTimer.Checked = True Then
-            ' The box holds seconds and Interval takes milliseconds, so "5" gives 5000.
-            tmrReadPB.Interval = CInt(txtInterval.Text) * 1000
+            Dim intSeconds As Integer
+            ' The box holds seconds and Interval takes milliseconds, so "5" gives 5000. Text that is
+            ' not a whole number of seconds the timer can take is reported and the box is unticked.
+            If Not Integer.TryParse(txtInterval.Text, intSeconds) OrElse intSeconds < 1 OrElse intSeconds > Integer.MaxValue \ 1000 Then
+                MessageBox.Show("Please enter the interval in whole seconds.", "LC SMS VB.net DEMO", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                chkPBTimer.Checked = False
+                Exit Sub
+            End If
+            tmrReadPB.Interval = intSeconds * 1000
             tmrReadPB.Enabled = True
         Else
             tmrReadPB.Enabled = False

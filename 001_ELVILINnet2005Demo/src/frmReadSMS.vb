@@ -20,9 +20,15 @@ Public Class frmReadSMS
 
     Private Sub chkInboxTimer_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkInboxTimer.CheckedChanged
         If chkInboxTimer.Checked Then
-            ' Converts seconds to milliseconds, so the default "5" gives 5000. CInt throws on text
-            ' that is not a number.
-            tmrReadInbox.Interval = CInt(txtInterval.Text) * 1000
+            Dim intSeconds As Integer
+            ' Converts seconds to milliseconds, so the default "5" gives 5000. Text that is not a
+            ' whole number of seconds the timer can take is reported and the box is unticked.
+            If Not Integer.TryParse(txtInterval.Text, intSeconds) OrElse intSeconds < 1 OrElse intSeconds > Integer.MaxValue \ 1000 Then
+                MessageBox.Show("Please enter the interval in whole seconds.", "LC SMS VB.net DEMO", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                chkInboxTimer.Checked = False
+                Exit Sub
+            End If
+            tmrReadInbox.Interval = intSeconds * 1000
             tmrReadInbox.Enabled = True
             mblnTimerEnabled = True
         Else
@@ -33,7 +39,7 @@ Public Class frmReadSMS
 
     Private Sub tmrReadInbox_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrReadInbox.Tick
         ' The timer stays off while the modem is read, so ticks cannot stack up. It is turned back
-        ' on only after a read is attempted. On the early exit below it stays off.
+        ' on when the read, or setting the memory, has ended.
         tmrReadInbox.Enabled = False
         Me.Enabled = False
         Cursor = Cursors.WaitCursor
@@ -50,6 +56,7 @@ Public Class frmReadSMS
         If frmMain.objSMS.ErrorNo <> 0 Then
             MessageBox.Show(frmMain.objSMS.ErrorDescription, "LC SMS VB.net DEMO", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Me.Enabled = True
+            tmrReadInbox.Enabled = True
             Cursor = Cursors.Default
             Exit Sub
         Else
@@ -114,7 +121,8 @@ Public Class frmReadSMS
 
         MessageBox.Show("Deletion of message(s) from Inbox memory completed.", "LC SMS VB.net DEMO", _
             MessageBoxButtons.OK, MessageBoxIcon.Information)
-        ' This redraws the list from the data of the last read. The inbox is not read again here.
+        ' The inbox is read again, so the list shows what is left in the memory.
+        frmMain.objSMS.ReadInbox(4)
         DisplayMessages()
 
         If mblnTimerEnabled Then tmrReadInbox.Enabled = True

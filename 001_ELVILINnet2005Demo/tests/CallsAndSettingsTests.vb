@@ -85,6 +85,10 @@ Public Class CallsAndSettingsTests
                 Assert.Empty(objSession.Click(.btnRefreshSettings))
                 Assert.Equal({"+15550777", "2", "3", "20"}, {.txtSMSC.Text, .txtSMSDelay.Text, .txtSMSRetry.Text, .txtTimeout.Text})
                 Assert.Contains("AT+CPIN=""4321""" & vbLf, objSession.WaitForModem("AT+CSCA=""+15550777"",145"))
+
+                .txtTimeout.Text = ""
+                Assert.Equal({"Please enter a number in Timeout, SMS Interval and SMS Retry."}, objSession.Click(.btnApplySettings))
+                Assert.Equal(20S, frmMain.objSMS.Timeout)
             End With
         End Using
     End Sub

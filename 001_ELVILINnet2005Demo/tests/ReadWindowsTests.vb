@@ -101,7 +101,6 @@ Public Class ReadWindowsTests
             frmRead.lvInbox.Items(2).Checked = True
             Assert.Equal({"Deletion of message(s) from Inbox memory completed."}, objSession.Click(frmRead.btnDeleteSMS))
             Assert.Contains("AT+CMGD=1" & vbLf & "AT+CMGD=3" & vbLf, objSession.WaitForModem("AT+CMGD=3"))
-            objSession.Click(frmRead.btnReadSMS)
             Assert.Equal({"two"}, frmRead.lvInbox.Items.Cast(Of ListViewItem).Select(Function(objItem) objItem.SubItems(1).Text))
 
             Assert.Equal({"Successfully deleted all messages from Inbox memory."}, objSession.Click(frmRead.btnClear))
@@ -116,6 +115,10 @@ Public Class ReadWindowsTests
             objSession.Click(objSession.Main.btnOpen)
             SendToSelf(objSession, "timed")
             Dim frmRead As frmReadSMS = OpenReadSMS(objSession)
+            frmRead.txtInterval.Text = ""
+            frmRead.chkInboxTimer.Checked = True
+            Assert.Equal("Please enter the interval in whole seconds.", objSession.Messages.Last)
+            Assert.False(frmRead.chkInboxTimer.Checked)
             frmRead.txtInterval.Text = "1"
             frmRead.chkInboxTimer.Checked = True
             WaitForRows(frmRead.lvInbox)
@@ -158,6 +161,10 @@ Public Class ReadWindowsTests
             objSession.Click(objSession.Main.btnReadPhonebook)
             Dim frmBook As frmReadPhoneBook = DemoSession.Window(Of frmReadPhoneBook)()
             frmBook.cboPBMemory.SelectedIndex = 1
+            frmBook.txtInterval.Text = "0"
+            frmBook.chkPBTimer.Checked = True
+            Assert.Equal("Please enter the interval in whole seconds.", objSession.Messages.Last)
+            Assert.False(frmBook.chkPBTimer.Checked)
             frmBook.txtInterval.Text = "1"
             frmBook.chkPBTimer.Checked = True
             WaitForRows(frmBook.lvPhonebook)
