@@ -393,14 +393,21 @@ namespace LC_SMS_CS_2005_Demo
         /// <param name="e">Event object</param>
         private void btnApplySettings_Click(System.Object sender, System.EventArgs e)
         {
+            short sDelay, sRetry, sTimeout;
+            //The three numbers are checked first, so a box that holds no number is reported and nothing is applied
+            if (!(short.TryParse(txtSMSDelay.Text, out sDelay) && short.TryParse(txtSMSRetry.Text, out sRetry) && short.TryParse(txtTimeout.Text, out sTimeout)))
+            {
+                System.Windows.Forms.MessageBox.Show("Please enter a number in Timeout, SMS Interval and SMS Retry.", "LC SMS CS DEMO", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error);
+                return;
+            }
             //Set the PIN of the SIM Card. If the SIM is already unlocked, setting PIN is not required
             objSMS.PIN = txtPin.Text;
             //Set the SMSC number based on the SIM Card used
             objSMS.SMSC = txtSMSC.Text;
             //Set the time delay between the two consecutive messages to sent
-            objSMS.SMSInterval = Convert.ToInt16(txtSMSDelay.Text);
-            objSMS.SMSRetry = Convert.ToInt16(txtSMSRetry.Text);
-            objSMS.Timeout = Convert.ToInt16(txtTimeout.Text);
+            objSMS.SMSInterval = sDelay;
+            objSMS.SMSRetry = sRetry;
+            objSMS.Timeout = sTimeout;
         }
 
         /// <summary>

@@ -116,8 +116,8 @@ namespace LC_SMS_CS_2005_Demo
         private void tmrReadPB_Tick(object sender, System.EventArgs e)
         {
             // Stopping the timer first keeps another tick from starting while this read and any
-            // message box are still open. It is switched back on only on the path that reaches
-            // ReadPhoneBook, so an error from setting the memory leaves polling stopped.
+            // message box are still open. It is switched back on when the read, or setting the
+            // memory, has ended.
             tmrReadPB.Enabled = false;
             this.Enabled = false;
             this.Cursor = Cursors.WaitCursor;
@@ -151,6 +151,7 @@ namespace LC_SMS_CS_2005_Demo
                     ((_GSMSMS)frmMain.objSMS).ErrorDescription, "LC SMS CS DEMO", 
                     MessageBoxButtons.OK, MessageBoxIcon.Information);
                 this.Enabled = true;
+                tmrReadPB.Enabled = true;
                 this.Cursor = Cursors.Default;
             }
             else
@@ -201,10 +202,18 @@ namespace LC_SMS_CS_2005_Demo
         {
             if (chkPBTimer.Checked == true)
             {
+                int iSeconds;
                 // The text box holds seconds and Timer.Interval takes milliseconds, so "5" becomes
-                // 5000. Text that is not a number makes Convert throw, and zero or a negative
-                // value is rejected by the timer.
-                tmrReadPB.Interval = Convert.ToInt32(txtInterval.Text) * 1000;
+                // 5000. Text that is not a whole number of seconds the timer can take is reported
+                // and the box is unticked.
+                if (!int.TryParse(txtInterval.Text, out iSeconds) || iSeconds < 1 || iSeconds > int.MaxValue / 1000)
+                {
+                    MessageBox.Show("Please enter the interval in whole seconds.", "LC SMS CS DEMO",
+                        MessageBoxButtons.OK, MessageBoxIcon.Information);
+                    chkPBTimer.Checked = false;
+                    return;
+                }
+                tmrReadPB.Interval = iSeconds * 1000;
                 tmrReadPB.Enabled = true;
             }
             else

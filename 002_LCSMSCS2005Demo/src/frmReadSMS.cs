@@ -108,6 +108,8 @@ namespace LC_SMS_CS_2005_Demo
 			}
 
 			System.Windows.Forms.MessageBox.Show("Deletion of message(s) from Inbox memory completed.", "LC SMS CS DEMO", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information);
+			// The inbox is read again, so the list shows what is left in the memory.
+			frmMain.objSMS.ReadInbox(4);
 			DisplayMessages();
 			if (mblnTimerEnabled) {
 				tmrReadInbox.Enabled = true;
@@ -198,13 +200,20 @@ namespace LC_SMS_CS_2005_Demo
 		private void chkInboxTimer_CheckedChanged(System.Object sender, System.EventArgs e)
 		{
 			if (chkInboxTimer.Checked) {
-				// The textbox holds seconds, so the default "5" gives 5000 ms. Non-numeric text
-				// throws from Convert.ToInt32. A value of 0 or less makes the Timer reject the
-				// Interval.
-				tmrReadInbox.Interval = System.Convert.ToInt32(txtInterval.Text) * 1000;
+				int iSeconds;
+				// The textbox holds seconds, so the default "5" gives 5000 ms. Text that is not a
+				// whole number of seconds the Timer can take is reported and the box is unticked.
+				if (!int.TryParse(txtInterval.Text, out iSeconds) || iSeconds < 1 || iSeconds > int.MaxValue / 1000) {
+					System.Windows.Forms.MessageBox.Show("Please enter the interval in whole seconds.", "LC SMS CS DEMO", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information);
+					chkInboxTimer.Checked = false;
+					return;
+				}
+				tmrReadInbox.Interval = iSeconds * 1000;
 				tmrReadInbox.Enabled = true;
+				mblnTimerEnabled = true;
 			} else {
 				tmrReadInbox.Enabled = false;
+				mblnTimerEnabled = false;
 			}
 		}
 

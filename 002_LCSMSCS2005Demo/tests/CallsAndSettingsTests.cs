@@ -85,6 +85,10 @@ namespace LC_SMS_CS_2005_Demo.Tests
                 Assert.Empty(session.Click(main.btnRefreshSettings));
                 Assert.Equal(new[] { "+15550777", "2", "3", "20" }, new[] { main.txtSMSC.Text, main.txtSMSDelay.Text, main.txtSMSRetry.Text, main.txtTimeout.Text });
                 Assert.Contains("AT+CPIN=\"4321\"\n", session.WaitForModem("AT+CSCA=\"+15550777\",145"));
+
+                main.txtTimeout.Text = "";
+                Assert.Equal(new[] { "Please enter a number in Timeout, SMS Interval and SMS Retry." }, session.Click(main.btnApplySettings));
+                Assert.Equal(20, frmMain.objSMS.Timeout);
             }
         }
     }

@@ -108,7 +108,6 @@ namespace LC_SMS_CS_2005_Demo.Tests
                     window.lvInbox.Items[2].Checked = true;
                     Assert.Equal(new[] { "Deletion of message(s) from Inbox memory completed." }, session.Click(window.btnDeleteSMS));
                     Assert.Contains("AT+CMGD=1\nAT+CMGD=3\n", session.WaitForModem("AT+CMGD=3"));
-                    session.Click(window.btnReadSMS);
                     Assert.Equal(new[] { "1|two|+155|" }, Rows(window.lvInbox));
 
                     Assert.Equal(new[] { "Successfully deleted all messages from Inbox memory." }, session.Click(window.btnClear));
@@ -127,6 +126,10 @@ namespace LC_SMS_CS_2005_Demo.Tests
                 SendToSelf(session, "timed");
                 session.Click<frmReadSMS>(session.Main.btnReadSMS, window =>
                 {
+                    window.txtInterval.Text = "";
+                    window.chkInboxTimer.Checked = true;
+                    Assert.Equal("Please enter the interval in whole seconds.", session.Messages.Last());
+                    Assert.False(window.chkInboxTimer.Checked);
                     window.txtInterval.Text = "1";
                     window.chkInboxTimer.Checked = true;
                     WaitForRows(window.lvInbox);
@@ -174,6 +177,10 @@ namespace LC_SMS_CS_2005_Demo.Tests
                 session.Click<frmReadPhoneBook>(session.Main.btnReadPhonebook, window =>
                 {
                     window.cboPBMemory.SelectedIndex = 4;
+                    window.txtInterval.Text = "0";
+                    window.chkPBTimer.Checked = true;
+                    Assert.Equal("Please enter the interval in whole seconds.", session.Messages.Last());
+                    Assert.False(window.chkPBTimer.Checked);
                     window.txtInterval.Text = "1";
                     window.chkPBTimer.Checked = true;
                     WaitForRows(window.lvPhonebook);
