@@ -1,8 +1,6 @@
 using System;
 using System.Windows.Forms;
 
-using lcgsmSMS;
-
 namespace LC_SMS_CS_2005_Demo
 {
     public partial class frmReadPhoneBook
@@ -53,33 +51,28 @@ namespace LC_SMS_CS_2005_Demo
             switch (cboPBMemory.SelectedIndex)
             {
                 case 0:
-                    ((_GSMSMS)frmMain.objSMS).PhoneBookMemory =
-                        "SM";
+                    frmMain.objSMS.PhoneBookMemory = "SM";
                     break;
                 case 1:
-                    ((_GSMSMS)frmMain.objSMS).PhoneBookMemory =
-                        "ME";
+                    frmMain.objSMS.PhoneBookMemory = "ME";
                     break;
                 case 2:
-                    ((_GSMSMS)frmMain.objSMS).PhoneBookMemory =
-                        "DC";
+                    frmMain.objSMS.PhoneBookMemory = "DC";
                     break;
                 case 3:
-                    ((_GSMSMS)frmMain.objSMS).PhoneBookMemory =
-                        "RC";
+                    frmMain.objSMS.PhoneBookMemory = "RC";
                     break;
                 case 4:
-                    ((_GSMSMS)frmMain.objSMS).PhoneBookMemory =
-                        "MC";
+                    frmMain.objSMS.PhoneBookMemory = "MC";
                     break;
             }
 
             // ErrorNo is checked after the memory is set, because the object reports a bad or
             // unsupported memory this way rather than by throwing.
-            if (((_GSMSMS)frmMain.objSMS).ErrorNo != 0)
+            if (frmMain.objSMS.ErrorNo != 0)
             {
                 MessageBox.Show(
-                    ((_GSMSMS)frmMain.objSMS).ErrorDescription, "LC SMS CS DEMO", 
+                    frmMain.objSMS.ErrorDescription, "LC SMS CS DEMO", 
                     MessageBoxButtons.OK, MessageBoxIcon.Information);
                 this.Enabled = true;
                 this.Cursor = Cursors.Default;
@@ -87,11 +80,11 @@ namespace LC_SMS_CS_2005_Demo
             else
             {
 
-                ((_GSMSMS)frmMain.objSMS).ReadPhoneBook();
-                if (((_GSMSMS)frmMain.objSMS).ErrorNo != 0)
+                frmMain.objSMS.ReadPhoneBook();
+                if (frmMain.objSMS.ErrorNo != 0)
                 {
                     MessageBox.Show(
-                        ((_GSMSMS)frmMain.objSMS).ErrorDescription, "LC SMS CS DEMO", 
+                        frmMain.objSMS.ErrorDescription, "LC SMS CS DEMO", 
                         MessageBoxButtons.OK, MessageBoxIcon.Information);
                     this.Enabled = true;
                     this.Cursor = Cursors.Default;
@@ -99,7 +92,7 @@ namespace LC_SMS_CS_2005_Demo
                 else
                 {
 
-                    if (((_GSMSMS)frmMain.objSMS).PhoneBookCount > 0)
+                    if (frmMain.objSMS.PhoneBookCount > 0)
                         DisplayPhoneBook();
                     else
                     {
@@ -124,31 +117,26 @@ namespace LC_SMS_CS_2005_Demo
             switch (cboPBMemory.SelectedIndex)
             {
                 case 0:
-                    ((_GSMSMS)frmMain.objSMS).PhoneBookMemory =
-                        "SM";
+                    frmMain.objSMS.PhoneBookMemory = "SM";
                     break;
                 case 1:
-                    ((_GSMSMS)frmMain.objSMS).PhoneBookMemory =
-                        "ME";
+                    frmMain.objSMS.PhoneBookMemory = "ME";
                     break;
                 case 2:
-                    ((_GSMSMS)frmMain.objSMS).PhoneBookMemory =
-                        "DC";
+                    frmMain.objSMS.PhoneBookMemory = "DC";
                     break;
                 case 3:
-                    ((_GSMSMS)frmMain.objSMS).PhoneBookMemory =
-                        "RC";
+                    frmMain.objSMS.PhoneBookMemory = "RC";
                     break;
                 case 4:
-                    ((_GSMSMS)frmMain.objSMS).PhoneBookMemory =
-                        "MC";
+                    frmMain.objSMS.PhoneBookMemory = "MC";
                     break;
             }
 
-            if (((_GSMSMS)frmMain.objSMS).ErrorNo != 0)
+            if (frmMain.objSMS.ErrorNo != 0)
             {
                 MessageBox.Show(
-                    ((_GSMSMS)frmMain.objSMS).ErrorDescription, "LC SMS CS DEMO", 
+                    frmMain.objSMS.ErrorDescription, "LC SMS CS DEMO", 
                     MessageBoxButtons.OK, MessageBoxIcon.Information);
                 this.Enabled = true;
                 tmrReadPB.Enabled = true;
@@ -157,20 +145,19 @@ namespace LC_SMS_CS_2005_Demo
             else
             {
 
-                ((_GSMSMS)frmMain.objSMS).ReadPhoneBook();
+                frmMain.objSMS.ReadPhoneBook();
                 // Unlike the button handler, an empty result clears the list silently, so a
                 // repeating read never pops a dialog just because the memory is empty.
-                if (((_GSMSMS)frmMain.objSMS).ErrorNo == 0)
+                if (frmMain.objSMS.ErrorNo == 0)
                 {
-                    if (((_GSMSMS)frmMain.objSMS).PhoneBookCount > 0)
+                    if (frmMain.objSMS.PhoneBookCount > 0)
                         DisplayPhoneBook();
                     else
                         lvPhonebook.Items.Clear();
                 }
                 else
                 {
-                    MessageBox.Show
-                        (((_GSMSMS)frmMain.objSMS).ErrorDescription);
+                    MessageBox.Show(frmMain.objSMS.ErrorDescription);
                 }
 
                 this.Enabled = true;
@@ -186,15 +173,11 @@ namespace LC_SMS_CS_2005_Demo
             // The phonebook accessors are 1-based, while ListView items are 0-based. Entry iIndex
             // is therefore stored at item iIndex - 1, so with three entries the items are 0..2 and
             // the shown indexes are 1..3.
-            for (int iIndex = 1;
-                iIndex <= ((_GSMSMS)frmMain.objSMS).PhoneBookCount;
-                iIndex++)
+            for (int iIndex = 1; iIndex <= frmMain.objSMS.PhoneBookCount; iIndex++)
             {
                 lvPhonebook.Items.Add(iIndex.ToString());
-                lvPhonebook.Items[iIndex - 1].SubItems.Add(
-                    ((_GSMSMS)frmMain.objSMS).get_PhoneBookName(iIndex));
-                lvPhonebook.Items[iIndex - 1].SubItems.Add(
-                    ((_GSMSMS)frmMain.objSMS).get_PhoneBookPhone(iIndex));
+                lvPhonebook.Items[iIndex - 1].SubItems.Add(frmMain.objSMS.get_PhoneBookName(iIndex));
+                lvPhonebook.Items[iIndex - 1].SubItems.Add(frmMain.objSMS.get_PhoneBookPhone(iIndex));
             }
         }
 
