@@ -3,21 +3,7 @@
 ' serial line, and SMS in PDU mode (TS 23.040 / 23.038). Every call that reaches the modem sets
 ' ErrorNo (0 = success) and ErrorDescription.
 
-''' <summary>
-''' The members that the C# demo calls through the interface.
-''' </summary>
-Public Interface _GSMSMS
-    Property PhoneBookMemory() As String
-    ReadOnly Property ErrorNo() As Integer
-    ReadOnly Property ErrorDescription() As String
-    Sub ReadPhoneBook()
-    ReadOnly Property PhoneBookCount() As Integer
-    ReadOnly Property PhoneBookName(ByVal Index As Integer) As String
-    ReadOnly Property PhoneBookPhone(ByVal Index As Integer) As String
-End Interface
-
 Public Class GSMSMS
-    Implements _GSMSMS
 
     Private Const ERR_PORT As Integer = 1
     Private Const ERR_TIMEOUT As Integer = 2
@@ -67,13 +53,13 @@ Public Class GSMSMS
         End Get
     End Property
 
-    Public ReadOnly Property ErrorNo() As Integer Implements _GSMSMS.ErrorNo
+    Public ReadOnly Property ErrorNo() As Integer
         Get
             Return mintErrorNo
         End Get
     End Property
 
-    Public ReadOnly Property ErrorDescription() As String Implements _GSMSMS.ErrorDescription
+    Public ReadOnly Property ErrorDescription() As String
         Get
             Return mstrErrorDescription
         End Get
@@ -474,7 +460,7 @@ Public Class GSMSMS
 
 #Region "Phonebook"
 
-    Public Property PhoneBookMemory() As String Implements _GSMSMS.PhoneBookMemory
+    Public Property PhoneBookMemory() As String
         Get
             Return mstrPhoneBookMemory
         End Get
@@ -486,7 +472,7 @@ Public Class GSMSMS
     ''' <summary>
     ''' Reads the whole range of PhoneBookMemory.
     ''' </summary>
-    Public Sub ReadPhoneBook() Implements _GSMSMS.ReadPhoneBook
+    Public Sub ReadPhoneBook()
         Dim arrRange() As String
         Dim strAnswer As String
         Dim colRead As New List(Of String())
@@ -505,20 +491,20 @@ Public Class GSMSMS
         mcolPhoneBook = colRead
     End Sub
 
-    Public ReadOnly Property PhoneBookCount() As Integer Implements _GSMSMS.PhoneBookCount
+    Public ReadOnly Property PhoneBookCount() As Integer
         Get
             Return mcolPhoneBook.Count
         End Get
     End Property
 
-    Public ReadOnly Property PhoneBookName(ByVal Index As Integer) As String Implements _GSMSMS.PhoneBookName
+    Public ReadOnly Property PhoneBookName(ByVal Index As Integer) As String
         Get
             If Index > TRIAL_ENTRIES Then Return ""
             Return mcolPhoneBook(Index - 1)(0)
         End Get
     End Property
 
-    Public ReadOnly Property PhoneBookPhone(ByVal Index As Integer) As String Implements _GSMSMS.PhoneBookPhone
+    Public ReadOnly Property PhoneBookPhone(ByVal Index As Integer) As String
         Get
             Return Left(mcolPhoneBook(Index - 1)(1), TRIAL_PHONE_CHARS)
         End Get
