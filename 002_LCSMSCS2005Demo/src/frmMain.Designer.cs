@@ -419,8 +419,6 @@ namespace LC_SMS_CS_2005_Demo
         private void btnSendMsg_Click(System.Object sender, System.EventArgs e)
         {
             string smsRefNo;
-            bool msgDelivered;
-            bool msgAlert;
 
             //If you check the concatenate check box, you can send long messages more than 
             //160 characters. At the destination end it will be treated as multiple messages
@@ -451,9 +449,6 @@ namespace LC_SMS_CS_2005_Demo
             //Sets the message validity period
             objSMS.ValidityPeriod = txtValidityPeriod.Text + cboValidity.Text.Substring(0, 1);
 
-            msgDelivered = chkDeliveryReport.Checked;
-            msgAlert = chkAlert.Checked;
-
             //Check if it is WAP Push message
             if (rbWapPush.Checked == true)
             {
@@ -472,7 +467,7 @@ namespace LC_SMS_CS_2005_Demo
                 }
 
                 //Encode the msg before sending
-                objSMS.WapPushEncode(txtPhoneNo.Text, txtMessage.Text, txtWapPushUrl.Text, msgDelivered);
+                objSMS.WapPushEncode(txtPhoneNo.Text, txtMessage.Text, txtWapPushUrl.Text, chkDeliveryReport.Checked);
 
                 //Check if the message is valid before sending
                 if (objSMS.WapPushCheckLength() == false)
@@ -485,7 +480,7 @@ namespace LC_SMS_CS_2005_Demo
             else
             {
                 //Send the message and check the message reference number
-                smsRefNo = objSMS.SendMessage(txtMessage.Text, txtPhoneNo.Text, msgDelivered, msgAlert);
+                smsRefNo = objSMS.SendMessage(txtMessage.Text, txtPhoneNo.Text, chkDeliveryReport.Checked, chkAlert.Checked);
             }
 
             if (objSMS.ErrorNo == 0)
@@ -691,7 +686,7 @@ namespace LC_SMS_CS_2005_Demo
             string replyMsg;
 
             //if user presses enter or ctrl+Z the AT command will be issued to the modem
-            if (e.KeyChar == Convert.ToChar("\r") || e.KeyChar == Convert.ToChar("\x1A"))
+            if (e.KeyChar == '\r' || e.KeyChar == '\x1A')
             {
                 //To get only the AT Command to send to the modem, Get the last line
                 //entered in the sample terminal before pressing enter. In the example 

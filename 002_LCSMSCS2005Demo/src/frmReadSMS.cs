@@ -31,8 +31,8 @@ namespace LC_SMS_CS_2005_Demo
 		{
 			mblnTimerEnabled = false;
 			chkInboxConcatenate.Checked = frmMain.objSMS.InboxConcatenate;
-			cboMsgMemory.Items.Add(("SIM Memory"));
-			cboMsgMemory.Items.Add(("Phone Memory"));
+			cboMsgMemory.Items.Add("SIM Memory");
+			cboMsgMemory.Items.Add("Phone Memory");
 			cboMsgMemory.SelectedIndex = 0;
 		}
 
@@ -102,7 +102,7 @@ namespace LC_SMS_CS_2005_Demo
 				if (lvInbox.Items[i - 1].Checked) {
 					frmMain.objSMS.InboxDelete(i);
 					if (frmMain.objSMS.ErrorNo != 0) {
-						System.Windows.Forms.MessageBox.Show((("Message " + i) + " could not be deleted.\r\nReason: " + frmMain.objSMS.ErrorDescription), "LC SMS CS DEMO", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information);
+						System.Windows.Forms.MessageBox.Show("Message " + i + " could not be deleted.\r\nReason: " + frmMain.objSMS.ErrorDescription, "LC SMS CS DEMO", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information);
 					}
 				}
 			}
