@@ -13,10 +13,10 @@ Public Class frmMain
         Dim strData As String
         Dim intPort As Integer
         Dim strComPort As String
-        Dim lngParity As String
+        Dim strParity As String
         Dim intDataBits As Int16
         Dim strStopBits As String
-        Dim sngCharacterEncoding As Long
+        Dim lngCharacterEncoding As Long
         Dim arrExisting() As String
         Dim intCounter As Integer
 
@@ -103,11 +103,11 @@ Public Class frmMain
             .Items.Add("Space")
         End With
 
-        lngParity = objSMS.Parity
+        strParity = objSMS.Parity
 
         ' Auto Detect Current Parity in ComboBox
         For intCounter = 0 To cboParity.Items.Count - 1
-            If Mid(cboParity.Items.Item(intCounter).ToString, 1, 1) = lngParity Then
+            If Mid(cboParity.Items.Item(intCounter).ToString, 1, 1) = strParity Then
                 cboParity.SelectedIndex = intCounter
                 Exit For
             End If
@@ -151,10 +151,10 @@ Public Class frmMain
             .Items.Add("16-bit Unicode(UCS2)")
         End With
 
-        sngCharacterEncoding = objSMS.CharEncoding
+        lngCharacterEncoding = objSMS.CharEncoding
         ' Maps 7, 8 and 16 bits to indices 0, 1 and 2, which is the reverse of btnSendMsg_Click.
         ' Any other value leaves the combo unselected.
-        Select Case sngCharacterEncoding
+        Select Case lngCharacterEncoding
             Case 7
                 cboCharacter.SelectedIndex = 0
             Case 8
