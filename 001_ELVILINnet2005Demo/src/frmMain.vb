@@ -283,6 +283,12 @@ Public Class frmMain
         End If
     End Sub
 
+    Private Sub txtTerminal_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtTerminal.KeyDown
+        ' Under Mono the box's own Ctrl+Z (undo) runs on key down and would take back the typed line
+        ' before KeyPress sends it.
+        If e.Control And e.KeyCode = Keys.Z Then e.Handled = True
+    End Sub
+
     Private Sub txtTerminal_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtTerminal.KeyPress
         Dim arr() As String
         Dim strSetText As String

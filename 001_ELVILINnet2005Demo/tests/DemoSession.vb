@@ -102,6 +102,18 @@ Public Class DemoSession
     End Sub
 
     ''' <summary>
+    ''' Types the keys (in the notation of SendKeys: "~" for Enter, "^z" for Ctrl+Z) into the box
+    ''' through its own key handling, as the keyboard does. SendKeys itself types only into the
+    ''' active window, and with no window manager there is none.
+    ''' </summary>
+    Public Shared Sub TypeKeys(ByVal txtBox As TextBox, ByVal strKeys As String)
+        Const Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Static
+        GetType(SendKeys).GetMethod("Parse", Hidden).Invoke(Nothing, New Object() {strKeys})
+        GetType(SendKeys).Assembly.GetType("System.Windows.Forms.XplatUI").GetMethod("SendInput", Hidden).Invoke(Nothing, New Object() {txtBox.Handle, GetType(SendKeys).GetField("keys", Hidden).GetValue(Nothing)})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>
     ''' The open window of the type, or Nothing.
     ''' </summary>
     Public Shared Function Window(Of T As Form)() As T

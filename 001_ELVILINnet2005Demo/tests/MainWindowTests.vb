@@ -90,6 +90,19 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub TerminalCtrlZSendsTheMessageTypedAfterThePrompt()
+        Using objSession As New DemoSession
+            objSession.Click(objSession.Main.btnOpen)
+            objSession.Main.txtTerminal.Text = "AT+CMGS=13"
+            objSession.Main.txtTerminal.Focus()
+            DemoSession.TypeKeys(objSession.Main.txtTerminal, "~0011000891515510000000AA01C1")
+            ' Ctrl+Z, pressed after the typing as a user does, is also the box's own undo.
+            DemoSession.TypeKeys(objSession.Main.txtTerminal, "^z")
+            Assert.Equal("AT+CMGS=13" & vbCrLf & "AT+CMGS=13" & vbLf & "0011000891515510000000AA01C1" & vbCrLf & "0011000891515510000000AA01C1" & vbCrLf & "+CMGS: 1" & vbCrLf & "OK", objSession.Main.txtTerminal.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TerminalOnAClosedPortShowsTheError()
         Using objSession As New DemoSession
             objSession.Main.txtTerminal.Text = "AT"
