@@ -671,6 +671,20 @@ namespace LC_SMS_CS_2005_Demo
         }
 
         /// <summary>
+        /// Handles the KeyDown event of the txtTerminal control. Under Mono the box's own Ctrl+Z
+        /// (undo) runs on key down and would take back the typed line before KeyPress sends it.
+        /// </summary>
+        /// <param name="sender">The terminal box</param>
+        /// <param name="e">Event object</param>
+        private void txtTerminal_KeyDown(System.Object sender, System.Windows.Forms.KeyEventArgs e)
+        {
+            if (e.Control && e.KeyCode == System.Windows.Forms.Keys.Z)
+            {
+                e.Handled = true;
+            }
+        }
+
+        /// <summary>
         /// Handles the KeyPress event of the txtTerminal control. Sends the AT Commands to and 
         /// displays the reply from the modem
         /// </summary>
@@ -1206,6 +1220,7 @@ namespace LC_SMS_CS_2005_Demo
             this.txtTerminal.TabIndex = 38;
             this.txtTerminal.TextChanged += new System.EventHandler(this.txtTerminal_TextChanged);
             this.txtTerminal.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.txtTerminal_KeyPress);
+            this.txtTerminal.KeyDown += new System.Windows.Forms.KeyEventHandler(this.txtTerminal_KeyDown);
             // 
             // lblterminal
             // 

@@ -135,6 +135,19 @@ namespace LC_SMS_CS_2005_Demo.Tests
         }
 
         /// <summary>
+        /// Types the keys (in the notation of SendKeys: "~" for Enter, "^z" for Ctrl+Z) into the box
+        /// through its own key handling, as the keyboard does. SendKeys itself types only into the
+        /// active window, and with no window manager there is none.
+        /// </summary>
+        public static void TypeKeys(TextBox box, string keys)
+        {
+            const BindingFlags hidden = BindingFlags.NonPublic | BindingFlags.Static;
+            typeof(SendKeys).GetMethod("Parse", hidden).Invoke(null, new object[] { keys });
+            typeof(SendKeys).Assembly.GetType("System.Windows.Forms.XplatUI").GetMethod("SendInput", hidden).Invoke(null, new object[] { box.Handle, typeof(SendKeys).GetField("keys", hidden).GetValue(null) });
+            Application.DoEvents();
+        }
+
+        /// <summary>
         /// The open window of the type, or null.
         /// </summary>
         public static T Window<T>() where T : Form

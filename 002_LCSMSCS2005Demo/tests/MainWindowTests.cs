@@ -98,6 +98,21 @@ namespace LC_SMS_CS_2005_Demo.Tests
         }
 
         [Fact]
+        public void TerminalCtrlZSendsTheMessageTypedAfterThePrompt()
+        {
+            using (var session = new DemoSession())
+            {
+                session.Click(session.Main.btnOpen);
+                session.Main.txtTerminal.Text = "AT+CMGS=13";
+                session.Main.txtTerminal.Focus();
+                DemoSession.TypeKeys(session.Main.txtTerminal, "~0011000891515510000000AA01C1");
+                // Ctrl+Z, pressed after the typing as a user does, is also the box's own undo.
+                DemoSession.TypeKeys(session.Main.txtTerminal, "^z");
+                Assert.Equal("AT+CMGS=13\r\nAT+CMGS=13\n0011000891515510000000AA01C1\r\n0011000891515510000000AA01C1\r\n+CMGS: 1\r\nOK", session.Main.txtTerminal.Text);
+            }
+        }
+
+        [Fact]
         public void TerminalOnAClosedPortShowsTheError()
         {
             using (var session = new DemoSession())
