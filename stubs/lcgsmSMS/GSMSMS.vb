@@ -196,13 +196,17 @@ Public Class GSMSMS
         Dim sbReply As New StringBuilder
         Dim dteEnd As Date = Date.Now.AddSeconds(dblSeconds)
         Dim blnFinal, blnUntil, blnError As Boolean
+        Dim strEcho As String
 
         WriteLog("> " & strText)
         objLine.Write(strText)
         Do
             sbReply.Append(objLine.Read())
             blnFinal = False : blnUntil = strUntil Is Nothing : blnError = False
+            ' The modem's echo of the written text is no result code, even when it reads like one.
+            strEcho = strText.Trim
             For Each strLine As String In Lines(sbReply.ToString)
+                If strLine = strEcho Then strEcho = Nothing : Continue For
                 If IsFinal(strLine) Then blnFinal = True : blnError = strLine <> "OK"
                 If strUntil IsNot Nothing AndAlso strLine.StartsWith(strUntil) Then blnUntil = True
             Next
